@@ -1,0 +1,21 @@
+Option Strict Off
+Option Explicit On
+Public Class Form1
+    Public CB1index As Integer
+
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        DGV.Rows.Add(16)
+        For I As Integer = 0 To 15
+            DGV.Item(0, I).Value = I + 1
+        Next
+        Com1Max = ComboBox1.Items.Count
+        ComboBox1.SelectedIndex = 0
+    End Sub
+
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBox1.SelectedIndexChanged
+        Dim FQ() As String = Split(Replace(ComboBox1.SelectedItem, "MHz", ""), "-")
+        CB1index = ComboBox1.SelectedIndex
+        RXFQMin = FQ(0)
+        RXFQMax = FQ(1)
+    End Sub
+End Class
