@@ -18,4 +18,12 @@ Public Class Form1
         RXFQMin = FQ(0)
         RXFQMax = FQ(1)
     End Sub
+
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then FILE_READ(OpenFileDialog1.FileName)
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK Then FILE_WRITE(SaveFileDialog1.FileName)
+    End Sub
 End Class

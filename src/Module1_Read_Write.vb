@@ -344,4 +344,22 @@ Module Module1_Read_Write
         End If
     End Sub
 
+    Sub FILE_READ(ByVal FileName As String)
+        Dim B() As Byte = IO.File.ReadAllBytes(FileName)
+        If B.Length <> ReadData.Length Then
+            MsgboxCH("文件错误", vbExclamation)
+            Exit Sub
+        End If
+        Buffer.BlockCopy(B, 0, ReadData, 0, B.Length)
+        ReadToLoad()
+        RD_READ()
+    End Sub
+
+    Sub FILE_WRITE(ByVal FileName As String)
+        WRITEMIMA()
+        Dim B(ReadData.Length - 1) As Byte
+        Buffer.BlockCopy(ReadData, 0, B, 0, B.Length)
+        IO.File.WriteAllBytes(FileName, B)
+    End Sub
+
 End Module
