@@ -26,4 +26,16 @@ Public Class Form1
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then FILE_WRITE(SaveFileDialog1.FileName)
     End Sub
+
+    Private Sub DGV_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DGV.CellValueChanged
+        If Forminit Or e.ColumnIndex <> 12 Then Exit Sub
+        Dim JS As String = DGV.Item(12, e.RowIndex).Value & ""
+        For Each BM As String In {Mid(JS, 1, 4), Mid(JS, 5, 4)}
+            If Trim(BM) <> "" AndAlso aaaaa(BM) Then
+                MsgboxCH("编码错误", vbExclamation)
+                Exit Sub
+            End If
+        Next
+        DGV12_SET1(e.RowIndex, JS)
+    End Sub
 End Class
