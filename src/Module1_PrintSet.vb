@@ -28,6 +28,8 @@ Module Module1_PrintSet
 
     Public hHook As Integer
 
+    Private HookProc As WinProc1 = AddressOf WinProc2
+
     Public Const HCBT_ACTIVATE As Integer = 5
 
     Public Const WH_CBT As Integer = 5
@@ -64,7 +66,7 @@ Module Module1_PrintSet
         Dim lMsgBoxReturnValue As Integer
         hLocalModule = GetWindowLong(Form1.Handle, GWL_HINSTANCE)
         wLocalThreadId = GetCurrentThreadId
-        hHook = SetWindowsHookEx(WH_CBT, AddressOf WinProc2, hLocalModule, wLocalThreadId)
+        hHook = SetWindowsHookEx(WH_CBT, HookProc, hLocalModule, wLocalThreadId)
         lMsgBoxReturnValue = MsgBox(A, B)
         Return lMsgBoxReturnValue
     End Function

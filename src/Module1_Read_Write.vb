@@ -98,16 +98,16 @@ Module Module1_Read_Write
                 Else
                     'MHZ模式
                     FQ1 = "&H" & FQ1
-                    ' If the text does not convert, the cell is blanked and bytes 7 to 10 are set
-                    ' to FF. The rest of the channel, including tones and flags, is skipped.
+                    ' If the text does not convert, the cell is blanked and the RX bytes 4 to 7 are
+                    ' set to FF. The rest of the channel, including tones and flags, is skipped.
                     Try
                         Form1.DGV.Item(1, CK).Value = Format(CInt(FQ1) / 100000, "000.00000")
                     Catch
                         Form1.DGV.Item(1, CK).Value = ""
+                        ReadData(CK + 5, 4) = &HFF
+                        ReadData(CK + 5, 5) = &HFF
+                        ReadData(CK + 5, 6) = &HFF
                         ReadData(CK + 5, 7) = &HFF
-                        ReadData(CK + 5, 8) = &HFF
-                        ReadData(CK + 5, 9) = &HFF
-                        ReadData(CK + 5, 10) = &HFF
                         Continue For
                     End Try
                     'MHZ模式
