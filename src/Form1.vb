@@ -31,7 +31,7 @@ Public Class Form1
         If Forminit Or e.ColumnIndex <> 12 Then Exit Sub
         Dim JS As String = DGV.Item(12, e.RowIndex).Value & ""
         For Each BM As String In {Mid(JS, 1, 4), Mid(JS, 5, 4)}
-            If Trim(BM) <> "" AndAlso aaaaa(BM) Then
+            If Trim(BM) <> "" AndAlso ToneCodeInvalid(BM) Then
                 MsgboxCH("编码错误", vbExclamation)
                 Exit Sub
             End If

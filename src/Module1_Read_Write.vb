@@ -277,7 +277,7 @@ Module Module1_Read_Write
     ''' Returns False when the code's display text is in CTCIndex(0..258), otherwise True. Only
     ''' "FFFF" maps to "OFF" here; other codes starting with F are read as decimal.
     ''' </summary>
-    Function aaaaa(ByVal bm As String) As Boolean
+    Function ToneCodeInvalid(ByVal bm As String) As Boolean
 
 
         '修改编码1
@@ -300,11 +300,11 @@ Module Module1_Read_Write
         End If
         For z As Integer = 0 To 258
             If CTCIndex(z) = bm Then
-                aaaaa = False
+                ToneCodeInvalid = False
                 Exit Function
             End If
         Next
-        aaaaa = True
+        ToneCodeInvalid = True
     End Function
     ''' <summary>
     ''' Stores the password in record 22 from byte 4, one MCodeWRITE byte per character, with FF
