@@ -20,15 +20,15 @@ Module Module1_PrintSet
     Declare Function UnhookWindowsHookEx Lib "user32" (ByVal hHook As Integer) As Integer
     Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA"(ByVal hwnd As Integer, ByVal nIndex As Integer) As Integer
     Declare Function GetCurrentThreadId Lib "kernel32" () As Integer
-    Declare Function SetWindowsHookEx Lib "user32" Alias "SetWindowsHookExA"(ByVal idHook As Integer, ByVal lpfn As WinProc1, ByVal hmod As Integer, ByVal dwThreadId As Integer) As Integer
+    Declare Function SetWindowsHookEx Lib "user32" Alias "SetWindowsHookExA"(ByVal idHook As Integer, ByVal lpfn As HookProc, ByVal hmod As Integer, ByVal dwThreadId As Integer) As Integer
     Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
     Declare Function GetWindowRect Lib "user32" (ByVal hwnd As Integer, ByRef lpRect As RECT) As Integer
 
-    Public Delegate Function WinProc1(ByVal lMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Delegate Function HookProc(ByVal lMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
     Public hHook As Integer
 
-    Private HookProc As WinProc1 = AddressOf WinProc2
+    Private CBTProcDelegate As HookProc = AddressOf CBTProc
 
     Public Const HCBT_ACTIVATE As Integer = 5
 
@@ -39,7 +39,7 @@ Module Module1_PrintSet
     ''' activating window so its centre matches Form1's centre. It then removes itself, so later
     ''' windows are not moved.
     ''' </summary>
-    Public Function WinProc2(ByVal lMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Function CBTProc(ByVal lMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
         Dim Rect1 As RECT, Rect2 As RECT
         Dim hdl As Integer, X As Integer, Y As Integer
         hdl = FindWindow(vbNullString, Form1.Text)
@@ -66,7 +66,7 @@ Module Module1_PrintSet
         Dim lMsgBoxReturnValue As Integer
         hLocalModule = GetWindowLong(Form1.Handle, GWL_HINSTANCE)
         wLocalThreadId = GetCurrentThreadId
-        hHook = SetWindowsHookEx(WH_CBT, HookProc, hLocalModule, wLocalThreadId)
+        hHook = SetWindowsHookEx(WH_CBT, CBTProcDelegate, hLocalModule, wLocalThreadId)
         lMsgBoxReturnValue = MsgBox(A, B)
         Return lMsgBoxReturnValue
     End Function
