@@ -51,7 +51,7 @@ Module Module1_Read_Write
     ''' </summary>
     Sub ReadToLoad()
         Dim CK As Integer, FQ1 As String, FQ2 As String, MO1 As String, MO2 As String, CT As String, NLQWS As Byte
-        Dim www As Integer, FQ As Single
+        Dim BandIndex As Integer, FQ As Single
         Dim MsgCH As String
         For CK = 0 To Form1.DGV.Rows.Count - 1
             FQ1 = NUMtoHEX(ReadData(CK + 5, 7)) & NUMtoHEX(ReadData(CK + 5, 6)) & NUMtoHEX(ReadData(CK + 5, 5)) & NUMtoHEX(ReadData(CK + 5, 4))
@@ -74,9 +74,9 @@ Module Module1_Read_Write
                     If RXFQMin <= FQ And FQ <= RXFQMax Then
                     Else
                         '修改串口
-                        For www = 0 To Com1Max - 1
-                            Form1.CB1index = www
-                            Form1.ComboBox1.SelectedIndex = www
+                        For BandIndex = 0 To Com1Max - 1
+                            Form1.CB1index = BandIndex
+                            Form1.ComboBox1.SelectedIndex = BandIndex
                             If RXFQMin <= FQ And FQ <= RXFQMax Then
                                 Exit For
                             End If
