@@ -16,7 +16,6 @@ Module Module1_PrintSet
 
     Public Const SWP_NOACTIVATE As Integer = &H10
 
-    Private Declare Function FindWindow Lib "user32" Alias "FindWindowA"(ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
     Declare Function UnhookWindowsHookEx Lib "user32" (ByVal hHook As Integer) As Integer
     Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA"(ByVal hwnd As Integer, ByVal nIndex As Integer) As Integer
     Declare Function GetCurrentThreadId Lib "kernel32" () As Integer
@@ -41,8 +40,7 @@ Module Module1_PrintSet
     ''' </summary>
     Public Function CBTProc(ByVal lMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
         Dim Rect1 As RECT, Rect2 As RECT
-        Dim hdl As Integer, X As Integer, Y As Integer
-        hdl = FindWindow(vbNullString, Form1.Text)
+        Dim X As Integer, Y As Integer
         If lMsg = HCBT_ACTIVATE Then
             GetWindowRect(Form1.Handle, Rect1)
             GetWindowRect(wParam, Rect2)

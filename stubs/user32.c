@@ -8,7 +8,6 @@
 
 typedef struct { int Left, Top, Right, Bottom; } RECT;
 
-int FindWindowA(const char *lpClassName, const char *lpWindowName) { return 0; }
 int GetWindowLongA(int hwnd, int nIndex) { return 0; }
 int SetWindowsHookExA(int idHook, void *lpfn, int hmod, int dwThreadId) { return 1; }
 int UnhookWindowsHookEx(int hHook) { return 1; }
