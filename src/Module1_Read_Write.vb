@@ -50,9 +50,8 @@ Module Module1_Read_Write
     ''' "145.00000".
     ''' </summary>
     Sub ReadToLoad()
-        Dim CK As Integer, FQ1 As String, FQ2 As String, MO1 As String, MO2 As String, CT As String, NLQWS As Byte
+        Dim CK As Integer, FQ1 As String, FQ2 As String, MO1 As String, CT As String, NLQWS As Byte
         Dim BandIndex As Integer, FQ As Single
-        Dim MsgCH As String
         For CK = 0 To Form1.DGV.Rows.Count - 1
             FQ1 = NUMtoHEX(ReadData(CK + 5, 7)) & NUMtoHEX(ReadData(CK + 5, 6)) & NUMtoHEX(ReadData(CK + 5, 5)) & NUMtoHEX(ReadData(CK + 5, 4))
             FQ2 = NUMtoHEX(ReadData(CK + 5, 11)) & NUMtoHEX(ReadData(CK + 5, 10)) & NUMtoHEX(ReadData(CK + 5, 9)) & NUMtoHEX(ReadData(CK + 5, 8))
@@ -115,7 +114,6 @@ Module Module1_Read_Write
                 End If
                 Form1.DGV.Item(3, CK).Value = Form1.DGV.Item(1, CK).Value
             End If
-            If CK = 2 Then MsgCH = ""
             '-------------------------------------------------------------
             If Form1.DGV.Item(1, CK).Value <> Nothing Then
                 Forminit = True
@@ -312,16 +310,15 @@ Module Module1_Read_Write
     ''' </summary>
     Sub WRITEMIMA()
         If Form1.TextBox2.Text = "" Then
-            Dim I As Integer, e3 As String
+            Dim I As Integer
             For I = 1 To Len(Form1.TextBox1.Text)
                 ReadData(22, 3 + I) = MCodeWRITE(Mid(Form1.TextBox1.Text, I, 1))
             Next
-            e3 = Len(Form1.TextBox1.Text) + 1
-            For I = e3 To 13
+            For I = Len(Form1.TextBox1.Text) + 1 To 13
                 ReadData(22, 3 + I) = &HFF
             Next
         Else
-            Dim I As Integer, e3 As String
+            Dim I As Integer
             ' Equal boxes clear the password: only bytes 4..11 become FF and MIMACLEAR is set.
             ' With TextBox2 empty, MIMACLEAR keeps its previous value.
             If Form1.TextBox1.Text = Form1.TextBox2.Text Then
@@ -337,8 +334,7 @@ Module Module1_Read_Write
             For I = 1 To Len(Form1.TextBox2.Text)
                 ReadData(22, 3 + I) = MCodeWRITE(Mid(Form1.TextBox2.Text, I, 1))
             Next
-            e3 = Len(Form1.TextBox2.Text) + 1
-            For I = e3 To 13
+            For I = Len(Form1.TextBox2.Text) + 1 To 13
                 ReadData(22, 3 + I) = &HFF
             Next
         End If
