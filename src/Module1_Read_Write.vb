@@ -72,7 +72,6 @@ Module Module1_Read_Write
                     ' Com1Max - 1 stays selected.
                     If RXFQMin <= FQ And FQ <= RXFQMax Then
                     Else
-                        '修改串口
                         For BandIndex = 0 To Com1Max - 1
                             Form1.CB1index = BandIndex
                             Form1.ComboBox1.SelectedIndex = BandIndex
@@ -154,7 +153,6 @@ Module Module1_Read_Write
                         Case Else
                             CT = Format(Val(CT) / 10, "0.0")
                     End Select
-                    '修改发射CT编码
 
                     Form1.DGV.Item(2, CK).Value = CT
                     Select Case Left(MO1, 1)
@@ -278,7 +276,6 @@ Module Module1_Read_Write
     Function ToneCodeInvalid(ByVal bm As String) As Boolean
 
 
-        '修改编码1
         If bm = "FFFF" Then
             bm = "OFF"
         Else
