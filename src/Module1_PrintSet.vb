@@ -61,11 +61,9 @@ Module Module1_PrintSet
     ''' </summary>
     Public Function MsgboxCH(ByVal A As String, ByVal B As Integer) As Integer
         Dim hLocalModule As Integer, wLocalThreadId As Integer
-        Dim lMsgBoxReturnValue As Integer
         hLocalModule = GetWindowLong(Form1.Handle, GWL_HINSTANCE)
         wLocalThreadId = GetCurrentThreadId
         hHook = SetWindowsHookEx(WH_CBT, CBTProcDelegate, hLocalModule, wLocalThreadId)
-        lMsgBoxReturnValue = MsgBox(A, B)
-        Return lMsgBoxReturnValue
+        Return MsgBox(A, B)
     End Function
 End Module
